@@ -48,13 +48,13 @@ Public Class Form1
             ' capped at the bar maximum. Example: 3 files give 100 / 4 = 25.
             posun = 100 / (lBox.Items.Count + 1)
             For i As Integer = 0 To lBox.Items.Count - 1
+                generovani(i)
                 ' generovani sets this on a file with the wrong format. The files after it are not
                 ' converted and zero.txt is not written.
                 If chybny_format = True Then
                     ProgBar.Value = "0"
                     Exit Sub
                 End If
-                generovani(i)
                 ProgBar.Value = Math.Min(ProgBar.Maximum, ProgBar.Value + posun)
             Next
             zero(FolderBrowserDialog2.SelectedPath)
@@ -391,11 +391,11 @@ Label16:
                     tVystup.Text = tVystup.Text & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbTab & XMLText(XMLName(i)) & vbTab & XMLText(XMLTyp(i)) & vbTab & "4" & vbTab & "P0:(" & XMLText(XMLTyp(i) - 4) & ".0;" & XMLText(XMLTyp(i) - 3) & ".0) P1:(" & XMLText(XMLTyp(i) - 2) & ".0;" & XMLText(XMLTyp(i) - 3) & ".0) P2:(" & XMLText(XMLTyp(i) - 2) & ".0;" & XMLText(XMLTyp(i) - 1) & ".0) P3:(" & XMLText(XMLTyp(i) - 4) & ".0;" & XMLText(XMLTyp(i) - 1) & ".0)" & vbTab & vbNewLine
                 End If
                 If XMLText(XMLTyp(i)) = "Polygon" Then
-                    ' Citac counts the text values stored since the previous Type, all read as X;Y
-                    ' pairs, so the polygon has Citac / 2 vertices. Example: a previous Type at
-                    ' index 10 and this one at 17 give Citac 6, with vertices read from indexes 11
+                    ' Citac counts the text values stored since the previous Name, all read as X;Y
+                    ' pairs, so the polygon has Citac / 2 vertices. Example: a previous Name at
+                    ' index 10 and this Type at 17 give Citac 6, with vertices read from indexes 11
                     ' to 16.
-                    Dim Citac As Integer = XMLTyp(i) - XMLTyp(i - 1) - 1
+                    Dim Citac As Integer = XMLTyp(i) - XMLName(i - 1) - 1
                     ' Citac - (Citac - 1) is always 1. Citac2 is the offset of the next pair after
                     ' P0, and Citac3 is the next vertex number.
                     Dim Citac2 As Integer = Citac - (Citac - 1)
