@@ -9,7 +9,7 @@ Public Class Form1
     ''' <summary>
     ''' Holds the stimulus names from the first converted file, starting at index 1. The index is
     ''' the stimulus ID used for later files and in zero.txt, and the array keeps its contents
-    ''' between calls of generovani.
+    ''' between calls of generovani in one run.
     ''' </summary>
     Dim Stimul(1) As String
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bData.Click
@@ -17,6 +17,7 @@ Public Class Form1
             tool.Text = ""
             ProgBar.Value = 0
             chybny_format = False
+            ReDim Stimul(1)
             ' The lists are cleared from the end, so each removal leaves the remaining indexes
             ' unchanged.
             For i As Integer = lBoxR.Items.Count - 1 To 0 Step -1
@@ -33,9 +34,9 @@ Public Class Form1
             If FolderBrowserDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
             Search(FolderBrowserDialog1.SelectedPath)
             ' This repeats until the chosen folder has no Ogama subfolder or the user agrees to
-            ' send the existing one to the recycle bin.
+            ' send the existing one to the recycle bin. Cancel stops the conversion.
             Do
-                FolderBrowserDialog2.ShowDialog()
+                If FolderBrowserDialog2.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
                 If System.IO.Directory.Exists(FolderBrowserDialog2.SelectedPath & "\Ogama") Then
                     If MsgBox("Složka již existuje, data v ní budou smazána.", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Složka existuje") = MsgBoxResult.No Then Continue Do
                     My.Computer.FileSystem.DeleteDirectory(FolderBrowserDialog2.SelectedPath & "\Ogama", FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
@@ -123,6 +124,7 @@ Public Class Form1
         sw.Close()
     End Sub
     Private Sub generovani(ByVal HodnotaIndexu As Integer)
+        Dim sw As StreamWriter = Nothing
         Try
             Dim ID As Integer = 11
             Dim STIMULUSID As Integer = 1
@@ -143,10 +145,10 @@ Public Class Form1
             Dim Lajna As Integer = 6
             FILELINES = ""
             ' The default respondent name is the text between the last two underscores of the
-            ' path, for example "P07" from "...\exp_P07_samples.txt".
+            ' path, for example "P07" from "...\exp_P07_samples.txt", and empty when it has none.
             Dim limit As Integer = InStrRev(lBox.Items(HodnotaIndexu), "_")
             Dim limit2 As Integer = InStrRev(lBox.Items(HodnotaIndexu), "_", limit - 1)
-            Dim Jmeno As String = Mid(lBox.Items(HodnotaIndexu), limit2 + 1, limit - limit2 - 1)
+            Dim Jmeno As String = Mid(lBox.Items(HodnotaIndexu), limit2 + 1, Math.Max(0, limit - limit2 - 1))
             tool.Text = lBox.Items(HodnotaIndexu)
             ' list(6) is the first field after the six-field header. A non-numeric value marks the
             ' file as having the wrong format.
@@ -184,24 +186,27 @@ Label15:
             Else
                 SUBJECT = Jmeno
             End If
-' Names taken from the path must meet the same rules, and the prompt repeats until they do.
+' Names taken from the path must meet the same rules, and the prompt repeats until they do. An
+' empty answer, including Cancel, skips this file.
 Label16:
             If IsNumeric(SUBJECT.Chars(0)) = True Then
                 MsgBox("Označení respondenta nesmí začínat číslicí.", MsgBoxStyle.Exclamation, "Nesmí začínat číslicí")
                 SUBJECT = InputBox(lBox.Items(HodnotaIndexu), "Pojmenujte respondenta", SUBJECT, -1, -1)
+                If SUBJECT = "" Then Exit Sub
                 GoTo Label16
             End If
             For i As Integer = 0 To Len(SUBJECT) - 1
                 If Not ((Asc(SUBJECT.Chars(i)) > 47 And Asc(SUBJECT.Chars(i)) < 58) Or (Asc(SUBJECT.Chars(i)) > 96 And Asc(SUBJECT.Chars(i)) < 123) Or (Asc(SUBJECT.Chars(i)) > 64 And Asc(SUBJECT.Chars(i)) < 91)) Then
                     MsgBox("Označení respondenta musí být tvořeno pouze alfanumerickými znaky.", MsgBoxStyle.Exclamation, "Pouze alfanumerické znaky")
                     SUBJECT = InputBox(lBox.Items(HodnotaIndexu), "Pojmenujte respondenta", SUBJECT, -1, -1)
+                    If SUBJECT = "" Then Exit Sub
                     GoTo Label16
                 End If
             Next
             lBoxR.Items.Add(SUBJECT)
             ' The file is opened in append mode, so a second input with the same subject name adds
             ' rows to the same table.
-            Dim sw As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(FolderBrowserDialog2.SelectedPath & "\" & SUBJECT & ".txt", True)
+            sw = My.Computer.FileSystem.OpenTextFileWriter(FolderBrowserDialog2.SelectedPath & "\" & SUBJECT & ".txt", True)
             ReDim Struktura(list.Length, 8)
             Struktura(0, 1) = "ID"
             Struktura(0, 2) = "TIME"
@@ -298,6 +303,7 @@ Label16:
             Next
             sw.Close()
         Catch
+            If sw IsNot Nothing Then sw.Close()
             MsgBox("Chyba programu", MsgBoxStyle.Critical, "Chyba")
         End Try
     End Sub
@@ -379,6 +385,7 @@ Label16:
                         End If
                 End Select
             End While
+            reader.Close()
             For i = 1 To Counter2 - 1
                 ' Rectangle corners come from the four values stored just before Type, read as X0,
                 ' Y0, X1, Y1. P0 to P3 are written as (X0;Y0), (X1;Y0), (X1;Y1), (X0;Y1).

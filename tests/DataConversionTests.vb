@@ -49,6 +49,15 @@ Public Class DataConversionTests
     End Sub
 
     <Fact>
+    Sub CancellingTheOutputFolderConvertsNothing()
+        Samples(Path.Combine(Data, "exp_P01_samples.txt"), "100 SMP 1 10 20 a.jpg")
+        Convert("OK")
+
+        Assert.False(Directory.Exists(Ogama))
+        Assert.Empty(Form.lBoxR.Items)
+    End Sub
+
+    <Fact>
     Sub ATypedNameIsAskedForAgainUntilItIsAlphanumericAndAnEmptyOneSkipsTheFile()
         Samples(Path.Combine(Data, "exp_P01_samples.txt"), "100 SMP 1 10 20 a.jpg")
         Form.CheckBox.Checked = True
