@@ -12,7 +12,7 @@ Public Class Form1
     ''' between calls of generovani in one run.
     ''' </summary>
     Dim Stimul(1) As String
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bData.Click
+    Private Sub bData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bData.Click
         Try
             tool.Text = ""
             ProgBar.Value = 0
@@ -324,7 +324,7 @@ Label16:
         End Try
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bAOI.Click
+    Private Sub bAOI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bAOI.Click
         Dim XMLText(1) As String
         Dim XMLTyp(1) As String
         Dim XMLName(1) As String
@@ -467,7 +467,7 @@ Label16:
         PanelData.Location = New Point(12, 12)
     End Sub
 
-    Private Sub bAOIex_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bAOIex.Click
+    Private Sub bAOIex_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bAOIex.Click
         Try
             FolderBrowserDialog1.Description = "Vyberte místo pro uložení souboru"
             FolderBrowserDialog1.ShowNewFolderButton = False
