@@ -126,22 +126,20 @@ Public Class Form1
     Private Sub generovani(ByVal HodnotaIndexu As Integer)
         Dim sw As StreamWriter = Nothing
         Try
-            Dim ID As Integer = 11
-            Dim STIMULUSID As Integer = 1
+            Dim ID As Integer = 1
             Dim SUBJECT As String
-            Dim STIMULUS As Integer = 1
             Dim TRIAL As Integer = 1
+            Dim STIMULUSID As Integer = 1
             Dim COLUMNS As Integer = 8
             Dim FILELINES As String
             Dim RADEK As Integer
             Dim Struktura(1, 8) As String
             Dim Obsah As String = My.Computer.FileSystem.ReadAllText(lBox.Items(HodnotaIndexu))
             Dim citac_radky As Double
-            Dim convert As String = Obsah
             ' Line ends become tabs, so the whole file is one flat field list.
-            convert = convert.Replace(vbNewLine, vbTab)
+            Obsah = Obsah.Replace(vbNewLine, vbTab)
             Dim list() As String
-            list = convert.Split(vbTab)
+            list = Obsah.Split(vbTab)
             Dim Lajna As Integer = 6
             FILELINES = ""
             ' The default respondent name is the text between the last two underscores of the
@@ -223,8 +221,8 @@ Label16:
                 For COLUMNS = 1 To 8 Step 1
                     Select Case COLUMNS
                         Case 1
-                            Struktura(RADEK, COLUMNS) = STIMULUSID
-                            STIMULUSID += 1
+                            Struktura(RADEK, COLUMNS) = ID
+                            ID += 1
                         Case 2
                             Struktura(RADEK, COLUMNS) = list(Lajna)
                             Lajna += 3
@@ -244,19 +242,19 @@ Label16:
                             If HodnotaIndexu = 0 Then
                                 If RADEK > 1 Then
                                     If Struktura(RADEK, 8) = Struktura(RADEK - 1, 8) Then
-                                        Struktura(RADEK, 4) = STIMULUS
-                                        Struktura(RADEK, 7) = STIMULUS
+                                        Struktura(RADEK, 4) = TRIAL
+                                        Struktura(RADEK, 7) = TRIAL
                                     Else
-                                        STIMULUS += 1
-                                        Struktura(RADEK, 4) = STIMULUS
-                                        ReDim Preserve Stimul(STIMULUS)
-                                        Stimul(STIMULUS) = list(Lajna)
-                                        Struktura(RADEK, 7) = STIMULUS
+                                        TRIAL += 1
+                                        Struktura(RADEK, 4) = TRIAL
+                                        ReDim Preserve Stimul(TRIAL)
+                                        Stimul(TRIAL) = list(Lajna)
+                                        Struktura(RADEK, 7) = TRIAL
                                     End If
                                 Else
-                                    Stimul(STIMULUS) = list(Lajna)
-                                    Struktura(RADEK, 4) = STIMULUS
-                                    Struktura(RADEK, 7) = STIMULUS
+                                    Stimul(TRIAL) = list(Lajna)
+                                    Struktura(RADEK, 4) = TRIAL
+                                    Struktura(RADEK, 7) = TRIAL
                                 End If
                             Else
                                 ' Later files also count stimulus changes in column 4. Column 7
@@ -264,28 +262,28 @@ Label16:
                                 ' IDs match those of the first file.
                                 If RADEK > 1 Then
                                     If Struktura(RADEK, 8) = Struktura(RADEK - 1, 8) Then
-                                        Struktura(RADEK, 7) = TRIAL
-                                        Struktura(RADEK, 4) = STIMULUS
+                                        Struktura(RADEK, 7) = STIMULUSID
+                                        Struktura(RADEK, 4) = TRIAL
                                     Else
-                                        STIMULUS += 1
-                                        Struktura(RADEK, 4) = STIMULUS
-                                        For STIMULUSIDD As Integer = 1 To Stimul.Count - 1
-                                            If list(Lajna) = Stimul(STIMULUSIDD) Then
-                                                TRIAL = STIMULUSIDD
+                                        TRIAL += 1
+                                        Struktura(RADEK, 4) = TRIAL
+                                        For i As Integer = 1 To Stimul.Count - 1
+                                            If list(Lajna) = Stimul(i) Then
+                                                STIMULUSID = i
                                                 Exit For
                                             End If
                                         Next
-                                        Struktura(RADEK, 7) = TRIAL
+                                        Struktura(RADEK, 7) = STIMULUSID
                                     End If
                                 Else
-                                    Struktura(RADEK, 4) = STIMULUS
-                                    For STIMULUSIDD As Integer = 1 To Stimul.Count - 1
-                                        If list(Lajna) = Stimul(STIMULUSIDD) Then
-                                            TRIAL = STIMULUSIDD
+                                    Struktura(RADEK, 4) = TRIAL
+                                    For i As Integer = 1 To Stimul.Count - 1
+                                        If list(Lajna) = Stimul(i) Then
+                                            STIMULUSID = i
                                             Exit For
                                         End If
                                     Next
-                                    Struktura(RADEK, 7) = TRIAL
+                                    Struktura(RADEK, 7) = STIMULUSID
                                 End If
                             End If
                             Lajna += 1
