@@ -73,14 +73,14 @@ Public Class Form1
     ''' "b.jpg" give rows 1 and 2 after the ZERO row.
     ''' </summary>
     Private Sub zero(ByVal Umisteni As String)
-        Dim Citac As String = ""
+        Dim Radek As String = ""
         ' Rows 0 and 1 are the header and the ZERO row, so Stimul.Count + 1 rows cover Stimul(1)
         ' to Stimul(Count - 1).
         Dim STR(Stimul.Count, 8) As Object
         Dim Citac2 As Integer = 1
-        Dim sw As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(FolderBrowserDialog2.SelectedPath & "\zero.txt", True)
-        For communion As Integer = 0 To Stimul.Count
-            If communion = 0 Then
+        Dim sw As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(Umisteni & "\zero.txt", True)
+        For citac_radky As Integer = 0 To Stimul.Count
+            If citac_radky = 0 Then
                 STR(0, 1) = "ID"
                 STR(0, 2) = "TIME"
                 STR(0, 3) = "SUBJECT"
@@ -89,37 +89,37 @@ Public Class Form1
                 STR(0, 6) = "Y"
                 STR(0, 7) = "STIMULUSID"
                 STR(0, 8) = "STIMULUS"
-            ElseIf communion = 1 Then
-                STR(communion, 1) = "0"
-                STR(communion, 2) = "500"
-                STR(communion, 3) = "ZERO"
-                STR(communion, 4) = "0"
-                STR(communion, 5) = "500"
-                STR(communion, 6) = "500"
-                STR(communion, 7) = "0"
-                STR(communion, 8) = "zero.jpg"
+            ElseIf citac_radky = 1 Then
+                STR(citac_radky, 1) = "0"
+                STR(citac_radky, 2) = "500"
+                STR(citac_radky, 3) = "ZERO"
+                STR(citac_radky, 4) = "0"
+                STR(citac_radky, 5) = "500"
+                STR(citac_radky, 6) = "500"
+                STR(citac_radky, 7) = "0"
+                STR(citac_radky, 8) = "zero.jpg"
             Else
-                STR(communion, 1) = Citac2
-                STR(communion, 2) = Citac2
-                STR(communion, 3) = "ZERO"
-                STR(communion, 4) = Citac2
-                STR(communion, 5) = Citac2
-                STR(communion, 6) = Citac2
-                STR(communion, 7) = Citac2
-                STR(communion, 8) = Stimul(Citac2)
+                STR(citac_radky, 1) = Citac2
+                STR(citac_radky, 2) = Citac2
+                STR(citac_radky, 3) = "ZERO"
+                STR(citac_radky, 4) = Citac2
+                STR(citac_radky, 5) = Citac2
+                STR(citac_radky, 6) = Citac2
+                STR(citac_radky, 7) = Citac2
+                STR(citac_radky, 8) = Stimul(Citac2)
                 Citac2 += 1
             End If
         Next
-        For zaokrouhleni As Integer = 0 To Stimul.Count
-            For communion As Integer = 1 To 8 Step 1
-                If communion < 8 Then
-                    Citac = Citac & STR(zaokrouhleni, communion) & vbTab
+        For citac_radky As Integer = 0 To Stimul.Count
+            For citac_sloupce As Integer = 1 To 8 Step 1
+                If citac_sloupce < 8 Then
+                    Radek = Radek & STR(citac_radky, citac_sloupce) & vbTab
                 Else
-                    Citac = Citac & STR(zaokrouhleni, communion)
+                    Radek = Radek & STR(citac_radky, citac_sloupce)
                 End If
             Next
-            sw.WriteLine(Citac)
-            Citac = ""
+            sw.WriteLine(Radek)
+            Radek = ""
         Next
         sw.Close()
     End Sub
