@@ -53,7 +53,7 @@ Public Class Form1
                 ' generovani sets this on a file with the wrong format. The files after it are not
                 ' converted and zero.txt is not written.
                 If chybny_format = True Then
-                    ProgBar.Value = "0"
+                    ProgBar.Value = 0
                     Exit Sub
                 End If
                 ProgBar.Value = Math.Min(ProgBar.Maximum, ProgBar.Value + posun)
@@ -401,10 +401,10 @@ Label16:
                     ' index 10 and this Type at 17 give Citac 6, with vertices read from indexes 11
                     ' to 16.
                     Dim Citac As Integer = XMLTyp(i) - XMLName(i - 1) - 1
-                    ' Citac - (Citac - 1) is always 1. Citac2 is the offset of the next pair after
-                    ' P0, and Citac3 is the next vertex number.
-                    Dim Citac2 As Integer = Citac - (Citac - 1)
-                    Dim Citac3 As Integer = Citac - (Citac - 1)
+                    ' Citac2 is the offset of the next pair after P0, and Citac3 is the next vertex
+                    ' number.
+                    Dim Citac2 As Integer = 1
+                    Dim Citac3 As Integer = 1
                     tVystup.Text = tVystup.Text & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbTab & XMLText(XMLName(i)) & vbTab & "Polyline" & vbTab & Citac / 2 & vbTab & "P0:(" & XMLText(XMLTyp(i) - Citac) & ".0;" & XMLText(XMLTyp(i) - (Citac - 1)) & ".0) "
                     While (Citac / 2 > Citac3)
                         tVystup.Text = tVystup.Text & "P" & Citac3 & ":(" & XMLText(XMLTyp(i) - (Citac - Citac2 - 1)) & ".0;" & XMLText(XMLTyp(i) - (Citac - Citac2 - 2)) & ".0) "
@@ -507,10 +507,6 @@ Label16:
         Dim Citac As Integer
         Dim Posun As Double
         Dim Ulozeni As Double
-        Dim psun0 As Integer
-        Dim psun1 As Integer
-        Dim psun2 As Integer
-        Dim psun3 As Integer
         Dim Pole() As String
         TextBox1.Text = ""
 Label1:
